@@ -1,0 +1,102 @@
+Imports System.ComponentModel
+
+
+Public Class TratamientoBack
+
+    ' Declare the WorkerThread object.
+    WithEvents BackgroundWorker1 As BackgroundWorker
+
+    Dim Result As Object
+
+    Dim Inicio As InicioTratamiento
+
+    Dim Retorna As RetornaTratamiento
+
+    Dim comunicacion As Comunica
+
+    Dim Param As Object
+
+    Dim Pass As Object
+
+
+    Sub New(ByVal i As InicioTratamiento, ByVal r As RetornaTratamiento, ByVal p As Object)
+
+        'create a new instace of the background worker
+        BackgroundWorker1 = New System.ComponentModel.BackgroundWorker
+
+        ' Without this, ReportProgress throws InvalidOperationException.
+        BackgroundWorker1.WorkerReportsProgress = True
+
+        AddHandler BackgroundWorker1.DoWork, _
+           AddressOf BackgroundWorker1_DoWork
+
+        AddHandler BackgroundWorker1.RunWorkerCompleted, _
+           AddressOf BackgroundWorker1_RunWorkerCompleted
+
+        AddHandler BackgroundWorker1.ProgressChanged, _
+            AddressOf BackgroundWorker1_ProcessChanged
+
+
+        'pass the work function to it's first parameter
+        Inicio = i
+
+        'pass the completion callback to it's second parameter 
+        Retorna = r
+
+        'pass Param to the heavy work
+        Param = p
+
+    End Sub
+
+    ''' <summary>
+    ''' RunWorkerAsync throws while the worker is still busy, so an instance runs only one job at a
+    ''' time.
+    ''' </summary>
+    Sub Start()
+        'start the background worker
+        Me.BackgroundWorker1.RunWorkerAsync()
+
+    End Sub
+
+
+    Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs)
+
+        ' If Inicio throws, completion is still raised and Retorna receives whatever Result
+        ' already holds.
+        Result = Inicio.Invoke(Param)
+
+    End Sub
+
+    Private Sub BackgroundWorker1_RunWorkerCompleted( _
+        ByVal sender As Object, _
+        ByVal e As RunWorkerCompletedEventArgs)
+
+        Retorna.Invoke(Result)
+
+
+    End Sub
+
+    Private Sub BackgroundWorker1_ProcessChanged( _
+        ByVal sender As Object, _
+        ByVal e As ProgressChangedEventArgs)
+        '  Process the event as appropriate.
+
+        comunicacion.Invoke(Pass)
+
+    End Sub
+
+    Sub Report(funcion As Comunica, O As Object)
+        Pass = O
+        comunicacion = funcion
+        ' ReportProgress only queues the handler, which reads Pass and comunicacion when it runs,
+        ' so a later Report can replace them first. The 0 percentage is not used.
+        BackgroundWorker1.ReportProgress(0)
+    End Sub
+
+    Public Delegate Sub Comunica(ByVal Objeto As Object)
+
+    Public Delegate Function InicioTratamiento(ByVal Param As Object) As Object
+
+    Public Delegate Sub RetornaTratamiento(ByVal Resultado As Object)
+
+End Class
