@@ -182,11 +182,11 @@ Public Class MainForm
         'lasst action
         If adv2 = True Then
             'All info obtained
-            info &= "{\b Firmado por: }" & X509.SubjectDN.GetValues(X509Name.CN)(0) & "\par" & System.Environment.NewLine
-            ' An issuer without a CN makes GetValues return an empty list and (0) throw. Only the
+            info &= "{\b Firmado por: }" & X509.SubjectDN.GetValueList(X509Name.CN)(0) & "\par" & System.Environment.NewLine
+            ' An issuer without a CN makes GetValueList return an empty list and (0) throw. Only the
             ' "Avalado por" line is dropped.
             Try
-                info &= "{\b Avalado por: }" & X509.IssuerDN.GetValues(X509Name.CN)(0) & "\par" & System.Environment.NewLine
+                info &= "{\b Avalado por: }" & X509.IssuerDN.GetValueList(X509Name.CN)(0) & "\par" & System.Environment.NewLine
             Catch ex As Exception
 
             End Try
@@ -222,7 +222,7 @@ Public Class MainForm
             'HashAlgorithm Name
             'read ID from content
             'compare it with algorithms and locate name
-            HashAlgBox.Text = TspUtil.GetDigestAlgName(TSTInfo.MessageImprint.HashAlgorithm.ObjectID.Id)
+            HashAlgBox.Text = DigestUtilities.GetAlgorithmName(TSTInfo.MessageImprint.HashAlgorithm.ObjectID)
 
             'Set MS Control status
             SaveCert.Enabled = True

@@ -3,13 +3,13 @@ Module Principal
 
     Sub Main()
 
-        ' The splash is only hidden, never closed, so this loop ends through CerrarAplicacion.
+        ' The splash is only hidden, never closed, so the program ends through CerrarAplicacion.
         Application.Run(PantallaBienvenida)
 
     End Sub
 
     Sub CerrarAplicacion()
-        Application.Exit()
+        End
     End Sub
 
 End Module

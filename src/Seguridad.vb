@@ -21,10 +21,10 @@ Public Class Seguridad
 
     ''' <summary>
     ''' Reads a time-stamp first as a bare CMS token and, if that fails, as a full time-stamp
-    ''' response. Results come back through the ByRef arguments. certMS must already be an instance,
-    ''' because the certificate is imported into it.
+    ''' response. Results come back through the ByRef arguments. certMS is replaced by a new
+    ''' instance holding the signer's certificate.
     ''' </summary>
-    Public Function obtenerInfoSello(ByRef contenidoSello As Byte(), ByRef timeS As TimeStampResponse, ByRef certificado As Org.BouncyCastle.X509.X509Certificate, ByRef certMS As System.Security.Cryptography.X509Certificates.X509Certificate2, ByRef selloInfo As Org.BouncyCastle.Asn1.Tsp.TstInfo, ByVal cadenaError As String, ByRef ChainVerify As Boolean) As MainForm.Informacion
+    Public Function obtenerInfoSello(ByRef contenidoSello As Byte(), ByRef timeS As TimeStampResponse, ByRef certificado As Org.BouncyCastle.X509.X509Certificate, ByRef certMS As System.Security.Cryptography.X509Certificates.X509Certificate2, ByRef selloInfo As Org.BouncyCastle.Asn1.Tsp.TstInfo, ByRef cadenaError As String, ByRef ChainVerify As Boolean) As MainForm.Informacion
 
         Dim listaCertificadosMD As New ArrayList
         Dim certificadoMD As X509Certificate2
@@ -78,7 +78,7 @@ Public Class Seguridad
                 Return MainForm.Informacion.NoCertificadoValido
             Else
                 Try
-                    certMS.Import(certificado.GetEncoded())
+                    certMS = New X509Certificate2(certificado.GetEncoded())
                 Catch ex As Exception
                     Return MainForm.Informacion.CertificadoIncNoValido
                 End Try
@@ -158,8 +158,7 @@ Public Class Seguridad
 
                         Try
 
-                            certificadoMicrosoft = New System.Security.Cryptography.X509Certificates.X509Certificate2
-                            certificadoMicrosoft.Import(fopenSigners.Item(indice).GetEncoded())
+                            certificadoMicrosoft = New System.Security.Cryptography.X509Certificates.X509Certificate2(CType(fopenSigners.Item(indice).GetEncoded(), Byte()))
                             listaCertificadosMD.Add(certificadoMicrosoft)
 
                         Catch ex As Exception
@@ -187,7 +186,7 @@ Public Class Seguridad
             End Try
 
             Try
-                certMS.Import(certificadoContenido.GetEncoded())
+                certMS = New X509Certificate2(certificadoContenido.GetEncoded())
             Catch ex As Exception
                 Return MainForm.Informacion.CertificadoIncNoValido
             End Try
