@@ -58,7 +58,6 @@ Partial Class AboutBox
         '
         'OKButton
         '
-        Me.OKButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.OKButton.Location = New System.Drawing.Point(297, 117)
         Me.OKButton.Name = "OKButton"
         Me.OKButton.Size = New System.Drawing.Size(75, 23)
