@@ -28,15 +28,15 @@ Public NotInheritable Class PantallaBienvenida
 
         Me.Visible = False
         variable = False
+        ' As on the timer path, MainForm is shown once the modal dialog has closed.
         If Dialog.Enabled Then
             Dialog.ShowDialog()
-        Else
-            Try
-                MainForm.Show()
-            Catch ex As Exception
-                MsgBox("Ha ocurrido un error imprevisto. Cerrando la aplicacion", MsgBoxStyle.Exclamation, "Error imprevisto")
-            End Try
         End If
+        Try
+            MainForm.Show()
+        Catch ex As Exception
+            MsgBox("Ha ocurrido un error imprevisto. Cerrando la aplicacion", MsgBoxStyle.Exclamation, "Error imprevisto")
+        End Try
     End Sub
 
 

@@ -150,16 +150,21 @@ Public Class Seguridad
                     Dim certificadoMicrosoft As New System.Security.Cryptography.X509Certificates.X509Certificate2
 
                     Dim encontrado As Boolean = True
-                    ' The first embedded certificate is taken as the signer. The rest go to
-                    ' listaCertificadosMD for the alternative chain search below.
+                    ' The embedded certificate whose SHA-1 hash matches the signing-certificate
+                    ' attribute is taken as the signer, or the first one if none does. The rest go
+                    ' to listaCertificadosMD for the alternative chain search below.
                     certificadoContenido = fopenSigners(0)
 
-                    For indice As Integer = 1 To fopenSigners.Count - 1
+                    For indice As Integer = 0 To fopenSigners.Count - 1
 
                         Try
 
                             certificadoMicrosoft = New System.Security.Cryptography.X509Certificates.X509Certificate2(CType(fopenSigners.Item(indice).GetEncoded(), Byte()))
-                            listaCertificadosMD.Add(certificadoMicrosoft)
+                            If certificadoMicrosoft.GetCertHash().SequenceEqual(hashCertificado) Then
+                                certificadoContenido = fopenSigners(indice)
+                            Else
+                                listaCertificadosMD.Add(certificadoMicrosoft)
+                            End If
 
                         Catch ex As Exception
                             Return MainForm.Informacion.CertificadoIncNoValido
@@ -226,7 +231,7 @@ Public Class Seguridad
         indiceListaMD = 0
         ' Only the response path with several embedded certificates fills listaCertificadosMD. The
         ' search stops at the first one that builds a chain with no status entries and whose
-        ' subject matches the signer's issuer.
+        ' subject matches the signer's issuer, and that one makes ChainVerify True.
         If Not ChainVerify Then
             If listaCertificadosMD.Count > 0 Then
 
@@ -253,6 +258,7 @@ Public Class Seguridad
 
                     Else
                         If certMS.IssuerName.Name.Equals(certificadoMD.SubjectName.Name) Then
+                            ChainVerify = True
                             Exit For
                         End If
                     End If

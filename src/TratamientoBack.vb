@@ -61,8 +61,7 @@ Public Class TratamientoBack
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs)
 
-        ' If Inicio throws, completion is still raised and Retorna receives whatever Result
-        ' already holds.
+        ' If Inicio throws, completion is still raised with the exception in e.Error.
         Result = Inicio.Invoke(Param)
 
     End Sub
@@ -71,6 +70,9 @@ Public Class TratamientoBack
         ByVal sender As Object, _
         ByVal e As RunWorkerCompletedEventArgs)
 
+        ' A failed work function hands on Nothing, as leerSello does for a read error, never the
+        ' result of an earlier run.
+        If e.Error IsNot Nothing Then Result = Nothing
         Retorna.Invoke(Result)
 
 
@@ -81,16 +83,17 @@ Public Class TratamientoBack
         ByVal e As ProgressChangedEventArgs)
         '  Process the event as appropriate.
 
-        comunicacion.Invoke(Pass)
+        Dim datos As Object() = CType(e.UserState, Object())
+        CType(datos(0), Comunica).Invoke(datos(1))
 
     End Sub
 
     Sub Report(funcion As Comunica, O As Object)
         Pass = O
         comunicacion = funcion
-        ' ReportProgress only queues the handler, which reads Pass and comunicacion when it runs,
-        ' so a later Report can replace them first. The 0 percentage is not used.
-        BackgroundWorker1.ReportProgress(0)
+        ' ReportProgress only queues the handler, so each call hands it its own function and
+        ' object, which a later Report can't replace first. The 0 percentage is not used.
+        BackgroundWorker1.ReportProgress(0, New Object() {comunicacion, Pass})
     End Sub
 
     Public Delegate Sub Comunica(ByVal Objeto As Object)

@@ -31,6 +31,7 @@ Public Class CryptoTSTests
         Dim recibido As Object = Nothing
         Dim tarea As New TratamientoBack(
             Function(p)
+                If hiloTrabajo <> 0 Then Throw New IOException()
                 hiloTrabajo = Thread.CurrentThread.ManagedThreadId
                 Return CStr(p) & " leido"
             End Function,
@@ -43,11 +44,28 @@ Public Class CryptoTSTests
         Assert.True(hecho.Wait(10000))
         Assert.Equal("sello leido", recibido)
         Assert.NotEqual(Thread.CurrentThread.ManagedThreadId, hiloTrabajo)
+
+        ' Started again, the work throws: the callback gets Nothing, not the first result.
+        hecho.Reset()
+        tarea.Start()
+        Assert.True(hecho.Wait(10000))
+        Assert.Null(recibido)
     End Sub
 
     <Fact>
     Public Sub Inicio_CreatesSplashWithItsFormsAndFiveWelcomePages()
+        ' A click on the title shows the welcome dialog and, once it closes, the main window.
         Using splash As New PantallaBienvenida
+            Dim campos As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+            Dim dialogo As Dialog1 = CType(GetType(PantallaBienvenida).GetField("Dialog", campos).GetValue(splash), Dialog1)
+            Dim mostrado As Boolean = False
+            AddHandler dialogo.Shown, Sub()
+                                          mostrado = True
+                                          dialogo.Close()
+                                      End Sub
+            GetType(PantallaBienvenida).GetMethod("ApplicationTitle_Click", campos).Invoke(splash, New Object() {splash, EventArgs.Empty})
+            Assert.True(mostrado)
+            Assert.True(CType(GetType(PantallaBienvenida).GetField("MainForm", campos).GetValue(splash), MainForm).Visible)
         End Using
 
         Dim paginas As String() = {My.Resources.saludo1, My.Resources.saludo2, My.Resources.saludo3, My.Resources.saludo4, My.Resources.saludo5}
@@ -100,8 +118,9 @@ Public Class CryptoTSTests
         Dim motivo As String = Nothing
         Dim cadenaValida As Boolean
 
-        ' A bare token and a full response both give the signer; its root is not trusted.
-        For Each nombre As String In {"token.tsr", "respuesta.tsr"}
+        ' A bare token and a full response, with the signer's certificate embedded first or after
+        ' the CA's, all give the signer; its root is not trusted.
+        For Each nombre As String In {"token.tsr", "respuesta.tsr", "respuesta_ca_primero.tsr"}
             Assert.Equal(MainForm.Informacion.Info, ObtenerInfo(nombre, certMS, motivo, cadenaValida))
             Assert.Contains("TSA de Pruebas", certMS.Subject)
             Assert.False(cadenaValida)
@@ -111,7 +130,8 @@ Public Class CryptoTSTests
         Assert.Equal(MainForm.Informacion.CertificadoIncNoValido, ObtenerInfo("alterado.tsr", certMS, motivo, cadenaValida))
         Assert.Equal(MainForm.Informacion.NoSelloTiempo, ObtenerInfo("basura.tsr", certMS, motivo, cadenaValida))
 
-        ' With the test root trusted, the chain of a signer with no critical extension builds.
+        ' With the test root trusted, the chain of a signer with no critical extension builds, and
+        ' the embedded CA certificate makes up for the TSA chain that Mono rejects.
         Dim ca As New X509Certificate2(Dato("ca.cer"))
         Dim raiz As New X509Store(StoreName.Root, StoreLocation.CurrentUser)
         raiz.Open(OpenFlags.ReadWrite)
@@ -119,6 +139,8 @@ Public Class CryptoTSTests
         raiz.Add(ca)
         Try
             Assert.Equal(MainForm.Informacion.Info, ObtenerInfo("token_valido.tsr", certMS, motivo, cadenaValida))
+            Assert.True(cadenaValida)
+            Assert.Equal(MainForm.Informacion.Info, ObtenerInfo("respuesta.tsr", certMS, motivo, cadenaValida))
             Assert.True(cadenaValida)
         Finally
             If Not yaConfiable Then raiz.Remove(ca)
