@@ -37,8 +37,8 @@ Public Class Seguridad
             ' block, such as input that is a response rather than a token, falls through to the
             ' response path in the Catch.
             Dim cms As New Org.BouncyCastle.Cms.CmsSignedData(Org.BouncyCastle.Asn1.Cms.ContentInfo.GetInstance(Asn1Object.FromByteArray(contenidoSello)))
-            Dim tstRsp As Byte() = CType(cms.SignedContent.GetContent(), Byte())
-            selloInfo = TstInfo.GetInstance(Asn1Object.FromByteArray(tstRsp))
+            Dim tstInfoCodificado As Byte() = CType(cms.SignedContent.GetContent(), Byte())
+            selloInfo = TstInfo.GetInstance(Asn1Object.FromByteArray(tstInfoCodificado))
 
             Dim certificados As Org.BouncyCastle.X509.Store.IX509Store = cms.GetCertificates("Collection")
 
@@ -92,8 +92,6 @@ Public Class Seguridad
 
         Catch e As Exception
 
-            Dim timeUserMode As Boolean = False
-
             ' Firma
             Dim certificadoContenido As Org.BouncyCastle.X509.X509Certificate
 
@@ -112,13 +110,13 @@ Public Class Seguridad
                 Dim fopenVerifyPrompt As New OpenFileDialog
                 Dim objFileStream As Stream = Nothing
                 ' A Nothing selector matches every certificate embedded in the token.
-                Dim fopenSigners As ArrayList = New ArrayList(timeS.TimeStampToken.GetCertificates("COLLECTION").GetMatches(Nothing))
+                Dim certificadosIncluidos As ArrayList = New ArrayList(timeS.TimeStampToken.GetCertificates("COLLECTION").GetMatches(Nothing))
 
 
                 ' Revisamos si hay certificado o que el usuario lo busque
 
                 ' Si no hay certificado se solicita al usuario que suba uno
-                If fopenSigners.Count = 0 Then
+                If certificadosIncluidos.Count = 0 Then
 
                     MsgBox("A continuación ha de escoger el certificado firmante del sello temporal seleccionado: ", MsgBoxStyle.Information, "Escoja el certificado firmante")
 
@@ -134,8 +132,6 @@ Public Class Seguridad
                     objFileStream = fopenVerifyPrompt.OpenFile
                     Dim mycert(objFileStream.Length - 1) As Byte
 
-                    Dim cantLeida As Integer = mycert.Length
-
                     Try
                         objFileStream.Read(mycert, 0, CInt(objFileStream.Length))
                         objFileStream.Close()
@@ -147,21 +143,20 @@ Public Class Seguridad
                 Else
                     ' Se tiene una lista de certificados
 
-                    Dim certificadoMicrosoft As New System.Security.Cryptography.X509Certificates.X509Certificate2
+                    Dim certificadoMicrosoft As System.Security.Cryptography.X509Certificates.X509Certificate2
 
-                    Dim encontrado As Boolean = True
                     ' The embedded certificate whose SHA-1 hash matches the signing-certificate
                     ' attribute is taken as the signer, or the first one if none does. The rest go
                     ' to listaCertificadosMD for the alternative chain search below.
-                    certificadoContenido = fopenSigners(0)
+                    certificadoContenido = certificadosIncluidos(0)
 
-                    For indice As Integer = 0 To fopenSigners.Count - 1
+                    For indice As Integer = 0 To certificadosIncluidos.Count - 1
 
                         Try
 
-                            certificadoMicrosoft = New System.Security.Cryptography.X509Certificates.X509Certificate2(CType(fopenSigners.Item(indice).GetEncoded(), Byte()))
+                            certificadoMicrosoft = New System.Security.Cryptography.X509Certificates.X509Certificate2(CType(certificadosIncluidos.Item(indice).GetEncoded(), Byte()))
                             If certificadoMicrosoft.GetCertHash().SequenceEqual(hashCertificado) Then
-                                certificadoContenido = fopenSigners(indice)
+                                certificadoContenido = certificadosIncluidos(indice)
                             Else
                                 listaCertificadosMD.Add(certificadoMicrosoft)
                             End If
@@ -199,8 +194,6 @@ Public Class Seguridad
         End Try
 
 
-        Dim myCertificates As New X509Certificate2Collection(certMS)
-
         ' Verificando certificado firmante 
         Dim X509Ch2 As X509Chain
 
@@ -236,7 +229,6 @@ Public Class Seguridad
             If listaCertificadosMD.Count > 0 Then
 
                 Dim objetivoChain As New X509Chain(False)
-                Dim flagChain As Boolean = False
 
                 objetivoChain.ChainPolicy.RevocationFlag = X509RevocationFlag.EntireChain
                 objetivoChain.ChainPolicy.RevocationMode = X509RevocationMode.NoCheck
@@ -244,7 +236,7 @@ Public Class Seguridad
                 For indiceListaMD = 0 To listaCertificadosMD.Count - 1
                     certificadoMD = CType(listaCertificadosMD.Item(indiceListaMD), X509Certificate2)
 
-                    flagChain = objetivoChain.Build(certificadoMD)
+                    objetivoChain.Build(certificadoMD)
 
                     If objetivoChain.ChainStatus.Length > 0 Then
                         If objetivoChain.ChainStatus(0).Status.ToString = "PartialChain" Then
@@ -276,13 +268,13 @@ Public Class Seguridad
     ''' Two uppercase hex digits per byte, high nibble first. For 171, 171 \ 16 = 10 and 171 Mod 16
     ''' = 11, giving "AB". For 5 the result is "05".
     ''' </summary>
-    Private Function ToHex(ByVal stin As Byte()) As String
+    Private Function ToHex(ByVal datos As Byte()) As String
 
-        Dim bytes As StringBuilder = New StringBuilder(stin.Length * 2)
-        For i As Integer = 0 To stin.Length - 1
-            bytes.Append((stin(i) \ 16).ToString("X") + (stin(i) Mod 16).ToString("X"))
+        Dim cadenaHex As StringBuilder = New StringBuilder(datos.Length * 2)
+        For i As Integer = 0 To datos.Length - 1
+            cadenaHex.Append((datos(i) \ 16).ToString("X") + (datos(i) Mod 16).ToString("X"))
         Next
-        Return bytes.ToString()
+        Return cadenaHex.ToString()
 
     End Function
 
