@@ -38,11 +38,11 @@ Public Class MainForm
     Private hashalg As GeneralDigest
 
     'Enum of possible results from obtaining info
+    ''' <summary>
+    ''' Results returned by obtenerInfoSello. Only Info leads to the full report and enables the
+    ''' buttons.
+    ''' </summary>
     Enum Informacion
-        ''' <summary>
-        ''' Results returned by obtenerInfoSello. Only Info leads to the full report and enables the
-        ''' buttons.
-        ''' </summary>
         SinCertificados
         MultiplesFirmantes
         CertificadoIncNoValido
@@ -66,17 +66,17 @@ Public Class MainForm
     Private Sub LoadTimeStamp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadTimeStamp.Click
         Try
             'Iniciar proceso de apertura de archivo
-            Dim [OF] As New OpenFileDialog
-            [OF].Filter = "Sello de tiempo (*.tsr)|*.tsr"
-            [OF].Multiselect = True
+            Dim dialogoSello As New OpenFileDialog
+            dialogoSello.Filter = "Sello de tiempo (*.tsr)|*.tsr"
+            dialogoSello.Multiselect = True
 
             'salir si no se obtiene un valor correcto
-            If [OF].ShowDialog <> Windows.Forms.DialogResult.OK Then
+            If dialogoSello.ShowDialog <> Windows.Forms.DialogResult.OK Then
                 Exit Sub
             End If
 
             'Leer el archivo
-            Dim fil As IO.Stream = [OF].OpenFile()
+            Dim fil As IO.Stream = dialogoSello.OpenFile()
             ' Add it to the back and pass the file ID stream
 
             'create new Backgound tsk, start it and refresh gui
@@ -102,11 +102,9 @@ Public Class MainForm
 
         'Dim a new byte array and assign size according the size of stream's data
         Dim ReadData(s.Length - 1) As Byte
-        Dim C As Integer
-        C = ReadData.Length
 
         'warn user in case of large files
-        If C > 20000 Then MsgBox("Se está tratando de abrir un archivo de gran extensión, podría producirse algún retardo", MsgBoxStyle.Information, "Información")
+        If ReadData.Length > 20000 Then MsgBox("Se está tratando de abrir un archivo de gran extensión, podría producirse algún retardo", MsgBoxStyle.Information, "Información")
 
         'Read it Synchonously
         Try
@@ -135,14 +133,14 @@ Public Class MainForm
         'ObtengoInfo
         Dim security As New Seguridad
         Dim motivoBadCert As String = Nothing
-        Dim advertencia As Boolean = False
-        Dim adv2 As Boolean = False
+        Dim cadenaValida As Boolean = False
+        Dim informacionObtenida As Boolean = False
         ' RTF header for the report. Text added after it must be RTF, and the closing "}" is added
         ' just before MainBox.Rtf is set.
         Dim info As String = "{\rtf1\ansi "
         ' The Info branch below reads X509, X509asMS and TSTInfo, and the buttons enabled there
         ' use them later, so it relies on this call having filled them in.
-        resultado = security.obtenerInfoSello(sello, TS, X509, X509asMS, TSTInfo, motivoBadCert, advertencia)
+        resultado = security.obtenerInfoSello(sello, TS, X509, X509asMS, TSTInfo, motivoBadCert, cadenaValida)
 
         'hago algo con el informe obtenido
         Select Case resultado
@@ -176,11 +174,11 @@ Public Class MainForm
             Case Informacion.ProblemaCadenaVerificacion
                 MainBox.BackColor = Color.Yellow
             Case Informacion.Info
-                adv2 = True
+                informacionObtenida = True
         End Select
 
         'lasst action
-        If adv2 = True Then
+        If informacionObtenida = True Then
             'All info obtained
             info &= "{\b Firmado por: }" & X509.SubjectDN.GetValueList(X509Name.CN)(0) & "\par" & System.Environment.NewLine
             ' An issuer without a CN makes GetValueList return an empty list and (0) throw. Only the
@@ -199,14 +197,13 @@ Public Class MainForm
             MainBox.BackColor = System.Drawing.Color.FromArgb(224, 224, 224)
 
             ' False takes the warning branch and appends motivoBadCert to the report.
-            If advertencia = False Then
+            If cadenaValida = False Then
                 MainBox.BackColor = System.Drawing.Color.LightYellow
                 info &= "{\b Certificado no seguro. }"
                 info &= "\par" & System.Environment.NewLine
                 info &= motivoBadCert
                 info &= "\par" & System.Environment.NewLine
             Else
-                MainBox.BackColor = System.Drawing.Color.PaleGreen
                 MainBox.BackColor = System.Drawing.Color.FromArgb(200, 235, 200)
                 info &= "{\b Certificado válido }"
             End If
@@ -324,8 +321,6 @@ Public Class MainForm
                     hashalg = New Sha224Digest()
                 Case NistObjectIdentifiers.IdSha256.Id
                     hashalg = New Sha256Digest()
-                Case NistObjectIdentifiers.IdSha256.Id
-                    hashalg = New Sha256Digest()
                 Case TeleTrusTObjectIdentifiers.RipeMD128.Id
                     hashalg = New RipeMD128Digest()
                 Case TeleTrusTObjectIdentifiers.RipeMD160.Id
@@ -368,7 +363,7 @@ Public Class MainForm
         System.Security.Cryptography.X509Certificates.X509Certificate2UI.DisplayCertificate(X509asMS)
     End Sub
 
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         Principal.CerrarAplicacion()
     End Sub
 #End Region
