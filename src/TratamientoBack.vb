@@ -12,11 +12,7 @@ Public Class TratamientoBack
 
     Dim Retorna As RetornaTratamiento
 
-    Dim comunicacion As Comunica
-
     Dim Param As Object
-
-    Dim Pass As Object
 
 
     Sub New(ByVal i As InicioTratamiento, ByVal r As RetornaTratamiento, ByVal p As Object)
@@ -34,7 +30,7 @@ Public Class TratamientoBack
            AddressOf BackgroundWorker1_RunWorkerCompleted
 
         AddHandler BackgroundWorker1.ProgressChanged, _
-            AddressOf BackgroundWorker1_ProcessChanged
+            AddressOf BackgroundWorker1_ProgressChanged
 
 
         'pass the work function to it's first parameter
@@ -78,7 +74,7 @@ Public Class TratamientoBack
 
     End Sub
 
-    Private Sub BackgroundWorker1_ProcessChanged( _
+    Private Sub BackgroundWorker1_ProgressChanged( _
         ByVal sender As Object, _
         ByVal e As ProgressChangedEventArgs)
         '  Process the event as appropriate.
@@ -89,11 +85,9 @@ Public Class TratamientoBack
     End Sub
 
     Sub Report(funcion As Comunica, O As Object)
-        Pass = O
-        comunicacion = funcion
         ' ReportProgress only queues the handler, so each call hands it its own function and
         ' object, which a later Report can't replace first. The 0 percentage is not used.
-        BackgroundWorker1.ReportProgress(0, New Object() {comunicacion, Pass})
+        BackgroundWorker1.ReportProgress(0, New Object() {funcion, O})
     End Sub
 
     Public Delegate Sub Comunica(ByVal Objeto As Object)
