@@ -4,17 +4,14 @@ Public Class Dialog1
     ''' Number of the page now shown, 1 to 5. Load sets it to 1 after the first page; each click on
     ''' Seguir loads the next page and then adds one.
     ''' </summary>
-    Dim i As Int16 = 0
-    Dim path As Uri
+    Dim pagina As Int16 = 0
 
 
     Private Sub Dialog1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        i = 1
+        pagina = 1
         MainForm.directorioAyuda.Text = Application.StartupPath()
-        Dim leida1 As String
-        leida1 = My.Resources.saludo1
-        WebBrowser1.DocumentText = leida1
+        WebBrowser1.DocumentText = My.Resources.saludo1
 
     End Sub
 
@@ -37,10 +34,9 @@ Public Class Dialog1
                 MsgBox("Ha ocurrido un error imprevisto. Cerrando la aplicacion", MsgBoxStyle.Exclamation, "Error imprevisto")
             End Try
         Else
-            Dim leida As String
-            leida = Nothing
+            Dim leida As String = Nothing
 
-            Select Case i
+            Select Case pagina
                 Case 1
                     leida = My.Resources.saludo2
                 Case 2
@@ -52,7 +48,7 @@ Public Class Dialog1
                 Case 5
                     Me.Visible = False
                     ' Set to 0 so the increment below leaves the counter at 1.
-                    i = 0
+                    pagina = 0
                     Try
                         MainForm.ShowDialog()
                         Me.Close()
@@ -62,7 +58,7 @@ Public Class Dialog1
                     End Try
             End Select
             WebBrowser1.DocumentText = leida
-            i = i + 1
+            pagina = pagina + 1
 
         End If
 

@@ -13,9 +13,9 @@ Public NotInheritable Class PantallaBienvenida
     ''' Stays True until the splash has handed over, so the title click and a later timer tick never
     ''' both open the next window.
     ''' </summary>
-    Private variable As Boolean = True
+    Private pendiente As Boolean = True
 
-    Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PantallaBienvenida_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' MainForm is created together with the splash, so its controls can be filled before it is
         ' shown.
         MainForm.directorioAyuda.Text = Application.StartupPath
@@ -27,7 +27,7 @@ Public NotInheritable Class PantallaBienvenida
     Private Sub ApplicationTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplicationTitle.Click
 
         Me.Visible = False
-        variable = False
+        pendiente = False
         ' As on the timer path, MainForm is shown once the modal dialog has closed.
         If Dialog.Enabled Then
             Dialog.ShowDialog()
@@ -43,8 +43,8 @@ Public NotInheritable Class PantallaBienvenida
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         Me.Visible = False
-        If variable Then
-            variable = False
+        If pendiente Then
+            pendiente = False
 
             ' The dialog is modal, so MainForm appears only after it closes.
             If Dialog.Enabled Then
