@@ -1,5 +1,5 @@
 Public Class Dialog1
-    Dim setin As New My.MySettings
+    Dim configuracion As New My.MySettings
     ''' <summary>
     ''' Number of the page now shown, 1 to 5. Load sets it to 1 after the first page; each click on
     ''' Seguir loads the next page and then adds one.
@@ -19,8 +19,8 @@ Public Class Dialog1
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' With the box checked, Seguir saves the choice and skips the remaining pages.
         If CheckBox.Checked Then
-            setin.VerExplicacion = False
-            setin.Save()
+            configuracion.VerExplicacion = False
+            configuracion.Save()
 
             Me.DialogResult = Windows.Forms.DialogResult.OK
             ' ShowDialog blocks until the main window closes, so this dialog is hidden first and

@@ -16,7 +16,7 @@ Imports Org.BouncyCastle.Crypto.Digests
 Public Class MainForm
 
     'settings file
-    Dim setin As New My.MySettings
+    Dim configuracion As New My.MySettings
     'end config information
 
     'Datos del sello
@@ -372,8 +372,8 @@ Public Class MainForm
     Private Sub VolverAMostrarBienvenidaToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VolverAMostrarBienvenidaToolStripMenuItem.Click
         ' This is saved to the settings file, so it takes effect the next time the application
         ' starts.
-        setin.VerExplicacion = True
-        setin.Save()
+        configuracion.VerExplicacion = True
+        configuracion.Save()
         MsgBox("La próxima vez que inicie la aplicación volverá a aparecer el diálogo de bienvenida", MsgBoxStyle.Information, "Información")
     End Sub
 
